@@ -39,11 +39,9 @@ Public Class frmAbout
         Dim strPath As String = String.Empty
 
         strPath = System.IO.Path.GetDirectoryName( _
-        System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase)
-        ' GetDirectoryName on the CodeBase URI leaves a "file:\" prefix, which Substring(6) strips
-        ' before the trailing backslash is added.
+        New Uri(System.Reflection.Assembly.GetExecutingAssembly.GetName.CodeBase).LocalPath)
         If Not strPath.Substring(Len(strPath) - 1, 1) = "\" Then
-            strPath = strPath.Substring(6) & "\"
+            strPath = strPath & "\"
         End If
 
         ' Starting at position 4 skips the drive root "C:\", so the root is never searched.
