@@ -135,8 +135,7 @@ Public Class frmLibrary
         If txt Is Nothing Then Exit Sub
 
         txt.SelectionStart = 0
-        ' A text longer than 9999 characters is only partly selected.
-        txt.SelectionLength = 9999
+        txt.SelectionLength = txt.TextLength
         txt = Nothing
 
     End Sub
@@ -201,11 +200,11 @@ Public Class frmLibrary
         ' A drive or folder that cannot be read, such as an empty drive or one without access,
         ' ends up with no children and no expand arrow.
         Try
-            dirCurrent = objNode.FullPath
+            dirCurrent = NodePath(objNode)
 
             'Populate Node with Sub Directory Nodes
             For Each strName In IO.Directory.GetDirectories(dirCurrent)
-                objChildNode = objNode.Nodes.Add(IO.Path.GetFileNameWithoutExtension(strName))
+                objChildNode = objNode.Nodes.Add(IO.Path.GetFileName(strName))
                 strPathSelect = strName
                 ' AfterSelect switches on these tag strings. Drive roots and placeholder nodes
                 ' have no tag, so they fall to Case Else.
@@ -234,10 +233,10 @@ Public Class frmLibrary
         ' Delete.
         Select Case objNode.Tag
             Case "File"
-                Dim fi As New System.IO.FileInfo(objNode.FullPath)
+                Dim fi As New System.IO.FileInfo(NodePath(objNode))
                 Dim ext As String
-                strPathSelect = objNode.FullPath.ToString
-                ext = System.IO.Path.GetExtension(objNode.FullPath.ToString)
+                strPathSelect = NodePath(objNode)
+                ext = System.IO.Path.GetExtension(NodePath(objNode))
                 Call Display_Common_Properties(fi)
                 If ext = ".txt" Then
                     txtData.Text = GetData(fi)
@@ -246,8 +245,9 @@ Public Class frmLibrary
                 End If
                 mnuEdit_Delete.Enabled = True
             Case "Directory"
-                Dim di As New System.IO.DirectoryInfo(objNode.FullPath)
-                strPathSelect = objNode.FullPath.ToString
+                Dim di As New System.IO.DirectoryInfo(NodePath(objNode))
+                strPathSelect = NodePath(objNode)
+                Call Display_Common_Properties(di)
                 txtData.Text = String.Empty
                 mnuEdit_Delete.Enabled = False
             Case Else
@@ -257,6 +257,14 @@ Public Class frmLibrary
         ' Open is enabled for any selection; btnEdit_Click itself checks for a .txt extension.
         mnuFile_Open.Enabled = True
     End Sub
+
+    ''' <summary>
+    ''' A drive root already ends with a separator, after which FullPath puts the tree's PathSeparator.
+    ''' Windows reads the doubled separator as one; Mono reads "/\tmp" as a UNC path, so it is made one.
+    ''' </summary>
+    Private Function NodePath(ByVal objNode As TreeNode) As String
+        Return objNode.FullPath.Replace(IO.Path.DirectorySeparatorChar & objTreeView.PathSeparator, IO.Path.DirectorySeparatorChar)
+    End Function
 
     ''' <summary>
     ''' Taking FileSystemInfo lets the same routine show both FileInfo and DirectoryInfo details.
@@ -419,7 +427,7 @@ Public Class frmLibrary
         End If
     End Sub
 
-    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click
+    Private Sub btnRefresh_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles btnRefresh.Click, mnuFile_Refresh.Click
         ' In Visual Basic, Nothing = String.Empty is True, so this also returns when nothing has
         ' been selected yet.
         If strPathSelect = String.Empty Then Exit Sub
