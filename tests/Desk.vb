@@ -46,10 +46,9 @@ Friend Class Desk
     End Function
 
     ''' <summary>Selects the node of a name in the test's folder.</summary>
-    Public Function Pick(ByVal name As String) As TreeNode
+    Public Sub Pick(ByVal name As String)
         Library.objTreeView.SelectedNode = Reach(IO.Path.Combine(Folder, name))
-        Return Library.objTreeView.SelectedNode
-    End Function
+    End Sub
 
     ''' <summary>Answers the next dialogs in turn: a button's text, or the text for an input box.</summary>
     Public Sub Answer(ByVal ParamArray replies() As String)
