@@ -105,7 +105,11 @@ Public Class frmLibrary
                             Case DialogResult.Yes
                                 ' The deleted file keeps its tree node until its parent is
                                 ' collapsed and expanded again.
-                                System.IO.File.Delete(strPathSelect)
+                                Try
+                                    System.IO.File.Delete(strPathSelect)
+                                Catch ex As Exception
+                                    MessageBox.Show(ex.Message, "File Error")
+                                End Try
                             Case DialogResult.No
                             Case DialogResult.Cancel
 
@@ -205,7 +209,6 @@ Public Class frmLibrary
             'Populate Node with Sub Directory Nodes
             For Each strName In IO.Directory.GetDirectories(dirCurrent)
                 objChildNode = objNode.Nodes.Add(IO.Path.GetFileName(strName))
-                strPathSelect = strName
                 ' AfterSelect switches on these tag strings. Drive roots and placeholder nodes
                 ' have no tag, so they fall to Case Else.
                 objChildNode.Tag = "Directory"
@@ -335,6 +338,7 @@ Public Class frmLibrary
                         blnExit = True
                 End Select
             Else
+ParseResults:
                 strFileName = IO.Path.GetFileName(strResults)
                 strDirectory = IO.Path.GetDirectoryName(strResults)
 
@@ -356,9 +360,9 @@ Public Class frmLibrary
                     End If
                 End If
 
-                'Check if strResults exists in Directory Path, If so warn user.
+                'Check if the file exists in Directory Path, If so warn user.
                 If FolderExists(strDirectory) Then
-                    If FileExists(strResults) Then
+                    If FileExists(strDirectory & "\" & strFileName) Then
                         Dim strmsg1s As String = "The File name exists under the selected directory, do you wish to continue?"
                         Select Case MessageBox.Show(strmsg1s, "Error!", MessageBoxButtons.YesNo, MessageBoxIcon.Question)
                             Case DialogResult.Yes
@@ -374,6 +378,9 @@ Public Class frmLibrary
                                             blnContinue = False
                                             blnExit = True
                                     End Select
+                                Else
+                                    ' A new entry is read and checked as the first one was.
+                                    GoTo ParseResults
                                 End If
                                 'End of new info Input ************
                             Case DialogResult.No

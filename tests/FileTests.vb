@@ -4,11 +4,14 @@ Public Class FileTests
         Using d As New Desk
             d.Pick("a.txt")
             Dim suggested As String = d.Folder & "\Text01.txt"
-            d.Answer(suggested, "No", suggested, "Yes")
+            ' After the warning of an existing file, the new entry is the one verified.
+            d.Answer(d.Folder & "\a.txt", "Yes", suggested, "No", suggested, "Yes")
             d.Library.btnAdd.PerformClick()
             Assert.Equal("Add Text File: " & suggested, d.Seen(0))
-            Assert.Equal(4, d.Seen.Count)
-            Assert.StartsWith("Verify Path: Your text file 'Text01.txt' is to be saved in the directory '" & d.Folder & "'", d.Seen(3))
+            Assert.Equal(6, d.Seen.Count)
+            Dim verify As String = "Verify Path: Your text file 'Text01.txt' is to be saved in the directory '" & d.Folder & "'"
+            Assert.StartsWith(verify, d.Seen(3))
+            Assert.StartsWith(verify, d.Seen(5))
             Assert.Equal({"notepad " & d.Folder & "/Text01.txt"}, d.Started(1))
         End Using
     End Sub
@@ -61,7 +64,10 @@ Public Class FileTests
     Public Sub DeleteAsksAndOnlyYesDeletes()
         Using d As New Desk
             Dim path As String = IO.Path.Combine(d.Folder, "a.txt")
+            IO.Directory.CreateDirectory(IO.Path.Combine(d.Folder, "sub", "inner"))
             d.Pick("a.txt")
+            ' Expanding a folder leaves the selected file's path as it was.
+            d.Reach(IO.Path.Combine(d.Folder, "sub")).Expand()
             d.Library.ActiveControl = d.Library.objTreeView
             d.Answer("No", "Yes")
             d.Library.mnuEdit_Delete.PerformClick()
