@@ -1,12 +1,5 @@
 Public Class frmLibrary
 
-    ''' <summary>
-    ''' These constants hide the Microsoft.VisualBasic constants of the same names inside this
-    ''' class, and hold the same characters.
-    ''' </summary>
-    Public Const vbCrLf As String = Chr(13) & Chr(10)
-    Public Const vbTab As String = Chr(9)
-
     Public Sub New()
         MyBase.New()
 
