@@ -31,7 +31,6 @@ Public Class frmLibrary
         Dim s As String
         Dim cntrl As Control
         Dim flag As Boolean
-        Dim idata As IDataObject = Clipboard.GetDataObject()
         flag = False
 
         Dim strWhichControl As String
@@ -61,17 +60,15 @@ Public Class frmLibrary
                 Select Case s
                     Case "Cut"
                         If txt.SelectedText <> String.Empty Then
-                            Dim str As String = CType(cntrl, TextBox).SelectedText()
                             ' Passing True keeps the text on the clipboard after this program
                             ' exits.
-                            Clipboard.SetDataObject(str, True)
+                            Clipboard.SetDataObject(txt.SelectedText, True)
                             mnuEdit_Paste.Enabled = True
                             mnuEdit_Undo.Enabled = True
                             txt.SelectedText = String.Empty
                         End If
                     Case "Copy"
                         If txt.SelectedText <> String.Empty Then
-                            Dim str As String = CType(cntrl, TextBox).SelectedText()
                             Clipboard.SetDataObject(txt.SelectedText, True)
                             mnuEdit_Paste.Enabled = True
                             mnuEdit_Undo.Enabled = True
