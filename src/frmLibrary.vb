@@ -28,36 +28,36 @@ Public Class frmLibrary
 
     Private Sub Clipboard_Handler(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles mnuEdit_Undo.Click, mnuEdit_Cut.Click, mnuEdit_Copy.Click, mnuEdit_Paste.Click, mnuEdit_Delete.Click
 
-        Dim s As String
+        Dim strAction As String
         Dim cntrl As Control
-        Dim flag As Boolean
-        flag = False
+        Dim blnHandled As Boolean
+        blnHandled = False
 
         Dim strWhichControl As String
         strWhichControl = Me.ActiveControl.Name
 
         If sender Is mnuEdit_Cut Then
-            s = "Cut"
+            strAction = "Cut"
         ElseIf sender Is mnuEdit_Copy Then
-            s = "Copy"
+            strAction = "Copy"
         ElseIf sender Is mnuEdit_Paste Then
-            s = "Paste"
+            strAction = "Paste"
         ElseIf sender Is mnuEdit_Undo Then
-            s = "Undo"
+            strAction = "Undo"
         ElseIf sender Is mnuEdit_Delete Then
-            s = "Delete"
+            strAction = "Delete"
         End If
 
-        ' Only direct children of the form are searched by name. If no control matches, flag stays
-        ' False and the error box below is shown.
+        ' Only direct children of the form are searched by name. If no control matches, blnHandled
+        ' stays False and the error box below is shown.
         For Each cntrl In Me.Controls
             If cntrl.Name = strWhichControl Then
                 Dim txt As TextBox
                 txt = TryCast(cntrl, TextBox)
                 ' Any focused control is accepted for Delete, because Delete acts on the selected
                 ' file path and not on the control.
-                If txt Is Nothing AndAlso s <> "Delete" Then Exit For
-                Select Case s
+                If txt Is Nothing AndAlso strAction <> "Delete" Then Exit For
+                Select Case strAction
                     Case "Cut"
                         If txt.SelectedText <> String.Empty Then
                             ' Passing True keeps the text on the clipboard after this program
@@ -105,11 +105,11 @@ Public Class frmLibrary
 
                         End Select
                 End Select
-                flag = True
+                blnHandled = True
                 Exit For
             End If
         Next
-        If flag = False Then
+        If blnHandled = False Then
             MessageBox.Show("An error has occured and the clipboard action failed", "Clipboard Error", _
              MessageBoxButtons.OK, MessageBoxIcon.Information, MessageBoxDefaultButton.Button1)
         End If
@@ -381,10 +381,10 @@ ParseResults:
                     End If
                 End If
 
-                Dim test As String = "Your text file '" & strFileName & "' is to be saved in the directory '" & strDirectory & "' is that correct?"
+                Dim strmsgVerify As String = "Your text file '" & strFileName & "' is to be saved in the directory '" & strDirectory & "' is that correct?"
                 ' Yes ends the loop, No asks for the path again, and Cancel leaves without
                 ' creating anything.
-                Select Case MessageBox.Show(test, "Verify Path", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
+                Select Case MessageBox.Show(strmsgVerify, "Verify Path", MessageBoxButtons.YesNoCancel, MessageBoxIcon.Question)
                     Case DialogResult.Yes
                         'continue with program
                         blnContinue = False
